@@ -766,6 +766,29 @@ Namespace phone600
         End Property
     End Class
     
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.3082"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.SoapTypeAttribute([Namespace]:="http://innovaphone.com/phone")>  _
+    Public Class No
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.3053"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="PhoneBinding", [Namespace]:="http://innovaphone.com/phone")>  _
+    Public Class Phone
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://innovaphone.com/phone#End", RequestNamespace:="http://innovaphone.com/phone", ResponseNamespace:="http://innovaphone.com/phone")>  _
+        Public Sub [End](ByVal session As Integer)
+            Me.Invoke("End", New Object() {session})
+        End Sub
+    End Class
+    
     ''' <summary>
     ''' Only the service proxy in this assembly can build these argument objects, because the
     ''' constructor is Friend. Each one carries the result of one asynchronous call together with

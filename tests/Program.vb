@@ -1,0 +1,121 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program as it runs for its user: its forms live on one thread with a message loop,
+''' its files are written to the current folder, and it reaches the stand-in phone on this
+''' machine. Message boxes are closed as they appear, and their captions kept in Said.
+''' </summary>
+Friend Module Program
+
+    Public ReadOnly Port As Integer = 18000 + Process.GetCurrentProcess().Id Mod 1000
+    Public ReadOnly Said As New List(Of String)
+    Private host As Control
+    Private phoneScreen As String
+    Private started As Boolean
+
+    ''' <summary>
+    ''' Runs the call on the program's thread and hands back what it returns.
+    ''' </summary>
+    Public Function OnUI(Of T)(ByVal f As Func(Of T)) As T
+        If host Is Nothing Then
+            Dim ready As New Threading.ManualResetEvent(False)
+            Dim ui As New Threading.Thread(
+                Sub()
+                    host = New Control()
+                    Dim h As IntPtr = host.Handle
+                    Dim closer As New Timer With {.Interval = 100, .Enabled = True}
+                    AddHandler closer.Tick, Sub() CloseMessages()
+                    ready.Set()
+                    Application.Run()
+                End Sub)
+            ui.IsBackground = True
+            ui.SetApartmentState(Threading.ApartmentState.STA)
+            ui.Start()
+            ready.WaitOne()
+        End If
+        Return CType(host.Invoke(f), T)
+    End Function
+
+    Public Sub OnUI(ByVal a As Action)
+        OnUI(Function() As Object
+                 a()
+                 Return Nothing
+             End Function)
+    End Sub
+
+    Private Sub CloseMessages()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Said.Add(f.Text)
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Public ReadOnly Property Forms As BigDisplay.My.MyProject.MyForms
+        Get
+            Return BigDisplay.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Makes the phone show this screen: the stand-in reads the file on each request.
+    ''' </summary>
+    Public Sub Phone(ByVal screen As String)
+        File.WriteAllText(phoneScreen, screen)
+    End Sub
+
+    Public Function Screen(ByVal name As String) As String
+        Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "screens", name))
+    End Function
+
+    ''' <summary>
+    ''' Starts the program in a new empty folder with this iPDKonf.txt, as a user does: the first
+    ''' time through BigDisp's Load, later through KonfigLoad, as "Exit (Esc)" loads the file again.
+    ''' The phone shows a screen of its own, polled once, since the first screen after a start
+    ''' is lost under Mono (user32's GetAsyncKeyState is missing).
+    ''' </summary>
+    Public Sub Start(ByVal konf As String)
+        If phoneScreen Is Nothing Then
+            phoneScreen = Path.GetTempFileName()
+            Dim stub As New Threading.Thread(Sub() PhoneStub.PhoneStub.Serve(Port, phoneScreen, "admin", "secret"))
+            stub.IsBackground = True
+            stub.Start()
+        End If
+        Phone(Screen("idle.xml").Replace("<forms", "<!-- " & Now.Ticks & " --><forms"))
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Environment.CurrentDirectory = folder
+        File.WriteAllText("iPDKonf.txt", konf.Replace("PHONE", "127.0.0.1:" & Port))
+        OnUI(Sub()
+                 If started Then
+                     Forms.BigDisp.KonfigLoad()
+                 Else
+                     started = True
+                     Forms.BigDisp.Show()
+                 End If
+             End Sub)
+        Poll()
+    End Sub
+
+    ''' <summary>
+    ''' One poll of the phone, as Timer1 makes it.
+    ''' </summary>
+    Public Sub Poll()
+        OnUI(Sub() Forms.BigDisp.Timer1_Tick(Nothing, EventArgs.Empty))
+    End Sub
+
+    ''' <summary>
+    ''' The settings file with the given lines changed, by line number from 1, else the defaults:
+    ''' small display, display keys, function keys, 30 keys.
+    ''' </summary>
+    Public Function Konf(ParamArray changes() As String) As String
+        Dim lines() As String = {"PHONE", "0", "0", "1", "", "", "", "0", "admin", "secret", "0", "Default", "0", "0", "1", "0", "0", "30", "0", "", ""}
+        For Each c As String In changes
+            Dim i As Integer = c.IndexOf("=")
+            lines(CInt(c.Substring(0, i)) - 1) = c.Substring(i + 1)
+        Next
+        Return String.Join(vbCrLf, lines) & vbCrLf
+    End Function
+
+End Module
