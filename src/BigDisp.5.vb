@@ -107,6 +107,7 @@ Partial Public NotInheritable Class BigDisp
             mystream = resp.GetResponseStream()
             sr = New StreamReader(mystream)
             readStr = sr.ReadToEnd()
+            resp.Close()
             If resp.StatusDescription = "OK " Then
                 LinkOK = True
             Else

@@ -99,11 +99,34 @@ Friend Module Program
     End Sub
 
     ''' <summary>
-    ''' One poll of the phone, as Timer1 makes it.
+    ''' One poll of the phone, as Timer1 makes it; tried again while Timer1's own tick is running,
+    ''' since that tick lets this call in through DoEvents and the call then returns at once.
     ''' </summary>
     Public Sub Poll()
-        OnUI(Sub() Forms.BigDisp.Timer1_Tick(Nothing, EventArgs.Empty))
+        Do Until OnUI(Function()
+                          If BigDisplay.BigDisp.TimerRekur Then Return False
+                          Forms.BigDisp.Timer1_Tick(Nothing, EventArgs.Empty)
+                          Return True
+                      End Function)
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
+
+    ''' <summary>
+    ''' The text or colour of a control on a form of the program, found by name.
+    ''' </summary>
+    Public Function Text(ByVal name As String, Optional ByVal form As String = "BD1") As String
+        Return OnUI(Function() Control(form, name).Text)
+    End Function
+
+    Public Function Colour(ByVal name As String, Optional ByVal form As String = "BD1") As Color
+        Return OnUI(Function() Control(form, name).BackColor)
+    End Function
+
+    Private Function Control(ByVal form As String, ByVal name As String) As Control
+        Dim f As Form = If(form = "BD1", Forms.BD1, If(form = "BD2", CType(Forms.BD2, Form), Forms.BigDisp))
+        Return f.Controls.Find(name, True)(0)
+    End Function
 
     ''' <summary>
     ''' The settings file with the given lines changed, by line number from 1, else the defaults:
