@@ -96,9 +96,9 @@ Partial Public NotInheritable Class BigDisp
         Else
             PrintLine(1, "0")
         End If
-        ' Only a checked option writes its line, so the key-count line depends on one of the three
-        ' being checked.
-        If keys30.Checked Then
+        ' 30 is written unless 60 or 90 is checked, also on a first start where none of the three
+        ' is, so the key-count line is always there.
+        If Not (keys60.Checked Or keys90.Checked) Then
             PrintLine(1, "30")
         End If
         If keys60.Checked Then
@@ -186,6 +186,33 @@ Partial Public NotInheritable Class BigDisp
         Popup.Checked = False
         Popup.Enabled = False
     End Sub
+    ''' <summary>
+    ''' The TTS window shows as many of its keys as the key count chosen here.
+    ''' </summary>
+    Private Sub keys_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles keys30.CheckedChanged, keys60.CheckedChanged, keys90.CheckedChanged
+        Dim i As Integer
+        For i = 0 To 89
+            TTS.btnArray(i).Visible = i < 30 Or (i < 60 And keys60.Checked) Or keys90.Checked
+        Next
+    End Sub
+
+    Private Sub ImmerImVG_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles ImmerImVG.CheckedChanged
+        BD1.TopMost = ImmerImVG.Checked
+        BD2.TopMost = ImmerImVG.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Counts the call duration each second while the phone is not idle; Gz is set to 0 on idle
+    ''' and when a call is connected.
+    ''' </summary>
+    Private Sub GSPDauer_Tick(sender As System.Object, e As System.EventArgs) Handles GSPDauer.Tick
+        If BD1.Gtimer = 1 Then
+            Gz = Gz + 1
+            BD1.GZeit.Text = Format(Gz \ 60, "00") & ":" & Format(Gz Mod 60, "00")
+            BD2.GZeit.Text = BD1.GZeit.Text
+        End If
+    End Sub
+
     Public Sub TraceON()
         TraceFlag = True
         ' The trace starts with screen 1.

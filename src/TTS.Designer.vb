@@ -5,14 +5,6 @@ Partial Public Class TTS
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Public Sub New()
-        MyBase.New()
-
-        Me.InitializeComponent()
-
-    End Sub
-
-    <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
@@ -30,6 +22,8 @@ Partial Public Class TTS
         'TTS
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.ClientSize = New System.Drawing.Size(904, 248)
         Me.Name = "TTS"
         Me.Text = "External function keys"

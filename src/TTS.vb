@@ -6,7 +6,8 @@ Public Class TTS
 
     Public btnArray(89) As Button
 
-    Private Sub TTS_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Public Sub New()
+        InitializeComponent()
         Dim i As Integer
         For i = 0 To 89
             btnArray(i) = New Button
@@ -14,6 +15,13 @@ Public Class TTS
             btnArray(i).Size = New Size(96, 22)
             Controls.Add(btnArray(i))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Timer1 saves the new position to iPDTTS.txt on its next tick.
+    ''' </summary>
+    Private Sub TTS_Move(sender As Object, e As System.EventArgs) Handles Me.Move
+        BigDisp.Timer1.Tag = "3"
     End Sub
 
 End Class

@@ -9,6 +9,7 @@ Friend Module Program
 
     Public ReadOnly Port As Integer = 18000 + Process.GetCurrentProcess().Id Mod 1000
     Public ReadOnly Said As New List(Of String)
+    Public Answer As Object
     Private host As Control
     Private phoneScreen As String
     Private started As Boolean
@@ -48,6 +49,11 @@ Friend Module Program
             If f.GetType().Name = "MessageBoxForm" Then
                 Said.Add(f.Text)
                 f.Close()
+            ElseIf f.GetType().Name = "DialogForm" Then
+                ' A colour or folder dialog: the user picks Answer and presses OK.
+                Dim owner As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                If TypeOf owner Is ColorDialog Then CType(owner, ColorDialog).Color = CType(Answer, Color) Else CType(owner, FolderBrowserDialog).SelectedPath = CStr(Answer)
+                f.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
@@ -70,12 +76,12 @@ Friend Module Program
     End Function
 
     ''' <summary>
-    ''' Starts the program in a new empty folder with this iPDKonf.txt, as a user does: the first
+    ''' Starts the program in a new empty folder (or the last one) with this iPDKonf.txt: the first
     ''' time through BigDisp's Load, later through KonfigLoad, as "Exit (Esc)" loads the file again.
     ''' The phone shows a screen of its own, polled once, since the first screen after a start
     ''' is lost under Mono (user32's GetAsyncKeyState is missing).
     ''' </summary>
-    Public Sub Start(ByVal konf As String)
+    Public Sub Start(ByVal konf As String, Optional ByVal sameFolder As Boolean = False)
         If phoneScreen Is Nothing Then
             phoneScreen = Path.GetTempFileName()
             Dim stub As New Threading.Thread(Sub() PhoneStub.PhoneStub.Serve(Port, phoneScreen, "admin", "secret"))
@@ -83,9 +89,9 @@ Friend Module Program
             stub.Start()
         End If
         Phone(Screen("idle.xml").Replace("<forms", "<!-- " & Now.Ticks & " --><forms"))
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Environment.CurrentDirectory = folder
+        If Not sameFolder Then
+            Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        End If
         File.WriteAllText("iPDKonf.txt", konf.Replace("PHONE", "127.0.0.1:" & Port))
         OnUI(Sub()
                  If started Then
@@ -110,6 +116,13 @@ Friend Module Program
                       End Function)
             Threading.Thread.Sleep(20)
         Loop
+    End Sub
+
+    ''' <summary>
+    ''' One tick of a timer of the program, through the handlers that it is joined to.
+    ''' </summary>
+    Public Sub Tick(ByVal timer As Func(Of Timer))
+        OnUI(Sub() GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(timer(), {EventArgs.Empty}))
     End Sub
 
     ''' <summary>
