@@ -19,6 +19,8 @@ Friend Module Program
     ''' </summary>
     Public Function OnUI(Of T)(ByVal f As Func(Of T)) As T
         If host Is Nothing Then
+            ' With no sound card the wav player hangs, unless ALSA plays to the stand-in null device.
+            Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "asound.conf"))
             Dim ready As New Threading.ManualResetEvent(False)
             Dim ui As New Threading.Thread(
                 Sub()
@@ -140,6 +142,33 @@ Friend Module Program
         Dim f As Form = If(form = "BD1", Forms.BD1, If(form = "BD2", CType(Forms.BD2, Form), Forms.BigDisp))
         Return f.Controls.Find(name, True)(0)
     End Function
+
+    ''' <summary>
+    ''' A folder of silent wav files for every sound the program plays by name, made once.
+    ''' </summary>
+    Public ReadOnly Property Wavs As String
+        Get
+            Dim folder As String = Path.Combine(Path.GetTempPath(), "wav" & Port)
+            If Not Directory.Exists(folder) Then
+                Directory.CreateDirectory(folder)
+                Dim m As New MemoryStream
+                Dim w As New BinaryWriter(m)
+                w.Write(System.Text.Encoding.ASCII.GetBytes("RIFF"))
+                w.Write(36 + 80)
+                w.Write(System.Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+                For Each n As Integer In {16, &H10001, 8000, 8000, &H80001}
+                    w.Write(n)
+                Next
+                w.Write(System.Text.Encoding.ASCII.GetBytes("data"))
+                w.Write(80)
+                w.Write(Enumerable.Repeat(CByte(128), 80).ToArray())
+                For Each name As String In "wellcome idle menu redial incommingCall hold C1 C2 C3 C4 0 1 2 3 4 5 6 7 8 9".Split(" "c)
+                    File.WriteAllBytes(Path.Combine(folder, name & ".wav"), m.ToArray())
+                Next
+            End If
+            Return folder
+        End Get
+    End Property
 
     ''' <summary>
     ''' The settings file with the given lines changed, by line number from 1, else the defaults:

@@ -49,7 +49,11 @@ Public Module PhoneStub
             ' The trailing space is part of the phone's status line, and the program checks it.
             status = "200 OK "
             headers = "Content-Type: text/xml" & vbCrLf
-            body = File.ReadAllBytes(screenFile)
+            ' Shared for writing too, so the screen can be rewritten while it is being read.
+            Using f As New FileStream(screenFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), m As New MemoryStream
+                f.CopyTo(m)
+                body = m.ToArray()
+            End Using
         End If
         Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.1 " & status & vbCrLf & headers & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
         stream.Write(head, 0, head.Length)
