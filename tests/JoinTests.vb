@@ -7,15 +7,13 @@ Public Class JoinTests
     Public Sub CallDurationCountsWhileThePhoneIsNotIdle()
         Start(Konf())
         Assert.Equal("00:00", Text("GZeit"))
-        Phone(Screen("call.xml"))
-        Poll()
+        Show(Screen("call.xml"))
         For i As Integer = 1 To 65
             Tick(Function() Forms.BigDisp.GSPDauer)
         Next
         Assert.Equal({"01:05", "01:05"}, {Text("GZeit"), Text("GZeit", "BD2")})
 
-        Phone(Screen("idle.xml"))
-        Poll()
+        Show(Screen("idle.xml"))
         Tick(Function() Forms.BigDisp.GSPDauer)
         Assert.Equal("01:05", Text("GZeit"))
     End Sub
@@ -54,8 +52,7 @@ Public Class JoinTests
         Start(Konf("11=1"))
         Assert.True(OnUI(Function() Forms.BD1.TraceGroup.Visible))
         OnUI(Sub() Forms.BD1.TraceButton.PerformClick())
-        Phone(Screen("call.xml"))
-        Poll()
+        Show(Screen("call.xml"))
         BigDisplay.BigDisp.TraceFlag = False
 
         Assert.Single(Directory.GetFiles(".", "iPD_TrDis1_*.xml"))

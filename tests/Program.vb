@@ -78,6 +78,14 @@ Friend Module Program
     End Function
 
     ''' <summary>
+    ''' The phone shows this screen and is polled.
+    ''' </summary>
+    Public Sub Show(ByVal screen As String)
+        Phone(screen)
+        Poll()
+    End Sub
+
+    ''' <summary>
     ''' Starts the program in a new empty folder (or the last one) with this iPDKonf.txt: the first
     ''' time through BigDisp's Load, later through KonfigLoad, as "Exit (Esc)" loads the file again.
     ''' The phone shows a screen of its own, polled once, since the first screen after a start

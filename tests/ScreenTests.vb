@@ -4,11 +4,6 @@
 ''' </summary>
 Public Class ScreenTests
 
-    Private Sub Show(ByVal screen As String)
-        Phone(screen)
-        Poll()
-    End Sub
-
     <Fact>
     Public Sub IdlePhoneShowsNumberCountsKeysAndFunctionKeys()
         Start(Konf("16=1"))

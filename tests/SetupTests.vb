@@ -61,8 +61,7 @@ Public Class SetupTests
         Press(Function() Forms.BigDisp.DB2Cursor)
         Assert.Equal(Color.Red, Colour("Ctest", "BigDisp"))
         Press(Function() Forms.BigDisp.ExitAndStart)
-        Phone(Screen("call.xml"))
-        Poll()
+        Show(Screen("call.xml"))
         Assert.Equal({Color.Blue.ToArgb(), Color.Yellow.ToArgb(), Color.Red.ToArgb()},
                      OnUI(Function() {Forms.BD2.Zeile1.ForeColor.ToArgb(), Forms.BD2.Zeile1.BackColor.ToArgb(), Forms.BD2.CL1.BackColor.ToArgb()}))
 
@@ -100,8 +99,7 @@ Public Class SetupTests
         Poll()
         Assert.Equal(0, BigDisplay.BigDisp.popdelay)
         ' The count is taken before the phone is asked, so the poll that sees the call counts once.
-        Phone(Screen("call.xml"))
-        Poll()
+        Show(Screen("call.xml"))
         Poll()
         Assert.Equal(1, BigDisplay.BigDisp.popdelay)
         Assert.Equal(FormWindowState.Normal, OnUI(Function() Forms.BD1.WindowState))

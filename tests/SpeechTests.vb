@@ -3,11 +3,6 @@
 ''' </summary>
 Public Class SpeechTests
 
-    Private Sub Show(ByVal screen As String)
-        Phone(screen)
-        Poll()
-    End Sub
-
     <Fact>
     Public Sub ADirectoryEntryIsReadAloudByTheSpeechEngine()
         Start(Konf("19=1", "20=" & Wavs))
