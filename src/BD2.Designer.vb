@@ -71,61 +71,61 @@ Partial Public Class BD2
         '
         Me.Zeile1.Location = New System.Drawing.Point(24, 10)
         Me.Zeile1.Name = "Zeile1"
-        Me.Zeile1.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile1.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile2
         '
         Me.Zeile2.Location = New System.Drawing.Point(24, 40)
         Me.Zeile2.Name = "Zeile2"
-        Me.Zeile2.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile2.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile3
         '
         Me.Zeile3.Location = New System.Drawing.Point(24, 70)
         Me.Zeile3.Name = "Zeile3"
-        Me.Zeile3.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile3.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile4
         '
         Me.Zeile4.Location = New System.Drawing.Point(24, 100)
         Me.Zeile4.Name = "Zeile4"
-        Me.Zeile4.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile4.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile5
         '
         Me.Zeile5.Location = New System.Drawing.Point(24, 130)
         Me.Zeile5.Name = "Zeile5"
-        Me.Zeile5.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile5.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile6
         '
         Me.Zeile6.Location = New System.Drawing.Point(24, 160)
         Me.Zeile6.Name = "Zeile6"
-        Me.Zeile6.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile6.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile7
         '
         Me.Zeile7.Location = New System.Drawing.Point(24, 190)
         Me.Zeile7.Name = "Zeile7"
-        Me.Zeile7.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile7.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile8
         '
         Me.Zeile8.Location = New System.Drawing.Point(24, 220)
         Me.Zeile8.Name = "Zeile8"
-        Me.Zeile8.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile8.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile9
         '
         Me.Zeile9.Location = New System.Drawing.Point(24, 250)
         Me.Zeile9.Name = "Zeile9"
-        Me.Zeile9.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile9.Size = New System.Drawing.Size(310, 26)
         '
         'Zeile10
         '
         Me.Zeile10.Location = New System.Drawing.Point(24, 280)
         Me.Zeile10.Name = "Zeile10"
-        Me.Zeile10.Size = New System.Drawing.Size(290, 26)
+        Me.Zeile10.Size = New System.Drawing.Size(310, 26)
         '
         'CL1
         '
@@ -171,104 +171,104 @@ Partial Public Class BD2
         '
         'Lamp1
         '
-        Me.Lamp1.Location = New System.Drawing.Point(330, 12)
+        Me.Lamp1.Location = New System.Drawing.Point(345, 12)
         Me.Lamp1.Name = "Lamp1"
         Me.Lamp1.Size = New System.Drawing.Size(12, 22)
         Me.Lamp1.BackColor = System.Drawing.Color.White
         '
         'Lab1
         '
-        Me.Lab1.Location = New System.Drawing.Point(350, 10)
+        Me.Lab1.Location = New System.Drawing.Point(365, 10)
         Me.Lab1.Name = "Lab1"
         Me.Lab1.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp2
         '
-        Me.Lamp2.Location = New System.Drawing.Point(330, 42)
+        Me.Lamp2.Location = New System.Drawing.Point(345, 42)
         Me.Lamp2.Name = "Lamp2"
         Me.Lamp2.Size = New System.Drawing.Size(12, 22)
         Me.Lamp2.BackColor = System.Drawing.Color.White
         '
         'Lab2
         '
-        Me.Lab2.Location = New System.Drawing.Point(350, 40)
+        Me.Lab2.Location = New System.Drawing.Point(365, 40)
         Me.Lab2.Name = "Lab2"
         Me.Lab2.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp3
         '
-        Me.Lamp3.Location = New System.Drawing.Point(330, 72)
+        Me.Lamp3.Location = New System.Drawing.Point(345, 72)
         Me.Lamp3.Name = "Lamp3"
         Me.Lamp3.Size = New System.Drawing.Size(12, 22)
         Me.Lamp3.BackColor = System.Drawing.Color.White
         '
         'Lab3
         '
-        Me.Lab3.Location = New System.Drawing.Point(350, 70)
+        Me.Lab3.Location = New System.Drawing.Point(365, 70)
         Me.Lab3.Name = "Lab3"
         Me.Lab3.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp4
         '
-        Me.Lamp4.Location = New System.Drawing.Point(330, 102)
+        Me.Lamp4.Location = New System.Drawing.Point(345, 102)
         Me.Lamp4.Name = "Lamp4"
         Me.Lamp4.Size = New System.Drawing.Size(12, 22)
         Me.Lamp4.BackColor = System.Drawing.Color.White
         '
         'Lab4
         '
-        Me.Lab4.Location = New System.Drawing.Point(350, 100)
+        Me.Lab4.Location = New System.Drawing.Point(365, 100)
         Me.Lab4.Name = "Lab4"
         Me.Lab4.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp5
         '
-        Me.Lamp5.Location = New System.Drawing.Point(330, 132)
+        Me.Lamp5.Location = New System.Drawing.Point(345, 132)
         Me.Lamp5.Name = "Lamp5"
         Me.Lamp5.Size = New System.Drawing.Size(12, 22)
         Me.Lamp5.BackColor = System.Drawing.Color.White
         '
         'Lab5
         '
-        Me.Lab5.Location = New System.Drawing.Point(350, 130)
+        Me.Lab5.Location = New System.Drawing.Point(365, 130)
         Me.Lab5.Name = "Lab5"
         Me.Lab5.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp6
         '
-        Me.Lamp6.Location = New System.Drawing.Point(330, 162)
+        Me.Lamp6.Location = New System.Drawing.Point(345, 162)
         Me.Lamp6.Name = "Lamp6"
         Me.Lamp6.Size = New System.Drawing.Size(12, 22)
         Me.Lamp6.BackColor = System.Drawing.Color.White
         '
         'Lab6
         '
-        Me.Lab6.Location = New System.Drawing.Point(350, 160)
+        Me.Lab6.Location = New System.Drawing.Point(365, 160)
         Me.Lab6.Name = "Lab6"
         Me.Lab6.Size = New System.Drawing.Size(130, 26)
         '
         'Lamp7
         '
-        Me.Lamp7.Location = New System.Drawing.Point(330, 192)
+        Me.Lamp7.Location = New System.Drawing.Point(345, 192)
         Me.Lamp7.Name = "Lamp7"
         Me.Lamp7.Size = New System.Drawing.Size(12, 22)
         Me.Lamp7.BackColor = System.Drawing.Color.White
         '
         'Lab7
         '
-        Me.Lab7.Location = New System.Drawing.Point(350, 190)
+        Me.Lab7.Location = New System.Drawing.Point(365, 190)
         Me.Lab7.Name = "Lab7"
         Me.Lab7.Size = New System.Drawing.Size(130, 26)
         '
         'Datum
         '
-        Me.Datum.Location = New System.Drawing.Point(350, 250)
+        Me.Datum.Location = New System.Drawing.Point(365, 250)
         Me.Datum.Name = "Datum"
         Me.Datum.Size = New System.Drawing.Size(130, 26)
         '
         'Zeit
         '
-        Me.Zeit.Location = New System.Drawing.Point(350, 280)
+        Me.Zeit.Location = New System.Drawing.Point(365, 280)
         Me.Zeit.Name = "Zeit"
         Me.Zeit.Size = New System.Drawing.Size(130, 26)
         '
@@ -295,7 +295,7 @@ Partial Public Class BD2
         '
         Me.TraceGroup.Controls.Add(Me.TraceButton)
         Me.TraceGroup.Controls.Add(Me.DspCNT)
-        Me.TraceGroup.Location = New System.Drawing.Point(330, 310)
+        Me.TraceGroup.Location = New System.Drawing.Point(345, 310)
         Me.TraceGroup.Name = "TraceGroup"
         Me.TraceGroup.Size = New System.Drawing.Size(150, 60)
         Me.TraceGroup.Text = "Trace"
@@ -316,7 +316,7 @@ Partial Public Class BD2
         'BD2
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
-        Me.ClientSize = New System.Drawing.Size(490, 380)
+        Me.ClientSize = New System.Drawing.Size(505, 380)
         Me.Controls.Add(Me.Zeile1)
         Me.Controls.Add(Me.Zeile2)
         Me.Controls.Add(Me.Zeile3)
