@@ -120,8 +120,11 @@ Partial Public NotInheritable Class BigDisp
         BD1.Konfig.Tag = ""
     End Sub
     Private Sub ResetDSP_Click(sender As System.Object, e As System.EventArgs) Handles ResetDSP.Click
+        ' Timer1 saves only the last moved window, so it saves each one before the next moves.
         BD1.Location = New Point(100, 100)
+        Timer1_Tick(Timer1, e)
         BD2.Location = New Point(100, 100)
+        Timer1_Tick(Timer1, e)
         TTS.Location = New Point(100, 100)
     End Sub
     Private Sub DB2Cursor_Click(sender As System.Object, e As System.EventArgs) Handles DB2Cursor.Click

@@ -43,10 +43,17 @@ Public Class SetupTests
     <Fact>
     Public Sub ResetDspPosPutsTheWindowsBack()
         Start(Konf("16=1"))
+        OnUI(Sub() Forms.BD1.Location = New Point(700, 420))
+        Poll()
         OpenSetup()
         Press(Function() Forms.BigDisp.ResetDSP)
+        Poll()
+        Press(Function() Forms.BigDisp.Escape)
         Assert.Equal({New Point(100, 100), New Point(100, 100), New Point(100, 100)},
                      OnUI(Function() {Forms.BD1.Location, Forms.BD2.Location, Forms.TTS.Location}))
+        For Each saved As String In {"iPDDisp0Pos.txt", "iPDDisp1Pos.txt", "iPDTTS.txt"}
+            Assert.Equal({"100", "100"}, File.ReadAllLines(saved).Select(Function(l) l.Trim()).ToArray())
+        Next
     End Sub
 
     <Fact>
