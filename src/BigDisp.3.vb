@@ -70,10 +70,9 @@ Partial Public NotInheritable Class BigDisp
             ' minute.
             If BD1.Zeit.Tag <> Minute(Now()) Then
                 BD1.Zeit.Tag = Minute(Now)
-                ' These fixed offsets assume Now converts as dd.MM.yyyy HH:mm:ss, giving HH:mm
-                ' here and dd.MM. plus the two-digit year below.
-                BD1.Zeit.Text = Mid(Now, 12, 5)
-                BD1.Datum.Text = Mid(Now, 1, 6) & Mid(Now, 9, 2)
+                ' The clock shows HH:mm and the date dd.MM.yy, whatever the regional format.
+                BD1.Zeit.Text = Format(Now, "HH:mm")
+                BD1.Datum.Text = Format(Now, "dd.MM.yy")
                 BD2.Datum.Text = BD1.Datum.Text
                 BD2.Zeit.Text = BD1.Zeit.Text
             End If
@@ -130,6 +129,8 @@ Partial Public NotInheritable Class BigDisp
 
             TimerRekur = False
         Catch myException
+            ' A reply that fails while it is read is closed too, so its connection is freed.
+            If Not objResponse Is Nothing Then objResponse.Close()
             If Err.Number <> 0 Then
                 ' Error 5 is treated as a lost connection: polling stops until LinkOK is set
                 ' again, and the config form is shown.

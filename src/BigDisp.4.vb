@@ -299,6 +299,8 @@ Partial Public NotInheritable Class BigDisp
         Else
             BD1.StartPosition = FormStartPosition.WindowsDefaultLocation
         End If
+        ' A missing file fails FileLen, which On Error skips, so ab is cleared first.
+        ab = 0
         ab = FileLen("iPDDisp1Pos.txt")
         If ab <> 0 Then
             BD2.StartPosition = FormStartPosition.Manual
@@ -317,6 +319,7 @@ Partial Public NotInheritable Class BigDisp
         Else
             BD2.StartPosition = FormStartPosition.WindowsDefaultLocation
         End If
+        ab = 0
         ab = FileLen("iPDTTS.txt")
         If ab <> 0 Then
             TTS.StartPosition = FormStartPosition.Manual

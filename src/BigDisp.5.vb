@@ -27,8 +27,8 @@ Partial Public NotInheritable Class BigDisp
         PrintLine(1, "Action...............;Aktion...............;Azione...............;Aksjon...............;")
         PrintLine(1, "Use Phone display;Benützen Sie das Telf.;Utilizzate il telefono;Bruk telefonens display;")
         PrintLine(1, "for this operation;für diesen Vorgang;per questa operazione;i stedet for PC;")
-        PrintLine(1, "Calls-(outbound);Rufe ausgehend;Chiamate in uscita ;Samtaler (inng.);")
-        PrintLine(1, "Calls-(inbound);Rufe eingehend ;Chiamate in entrata ;Samtaler (utg.);")
+        PrintLine(1, "Calls-(outbound);Rufe ausgehend;Chiamate in uscita ;Samtaler (utg.);")
+        PrintLine(1, "Calls-(inbound);Rufe eingehend ;Chiamate in entrata ;Samtaler (inng.);")
         PrintLine(1, "Please dial;Bitte wählen;Selezionare;Vennligst ring;")
         PrintLine(1, "Calls ;Rufe ;Chiamate ;Anrop ;")
         PrintLine(1, "Destination reached;Ziel erreicht;Destinazione raggiunta;Forbindelse etablert;")
@@ -126,6 +126,7 @@ Partial Public NotInheritable Class BigDisp
             Exit Sub
 
         Catch ex As Exception
+            If Not resp Is Nothing Then resp.Close()
             If Err.Number <> 0 Then
                 If Err.Number = 5 Then
                     MsgBox("connection to phone failed - please check plug, IP-adress, phone user and phone password", , "Warning - NO LOGIN")

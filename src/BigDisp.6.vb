@@ -290,16 +290,13 @@ Partial Public NotInheritable Class BigDisp
                             ' waiting ringing call goes to rows 11 and 12. Only the first two
                             ' are shown, though waitCount counts them all.
                             For itemNr = 0 To 3
-                                ' Didle is tested before cild fetches this item. On item 0 it
-                                ' reflects the phone ctrl text restored from sM4; on later
-                                ' items it reflects the call ctrl fetched in the previous
-                                ' pass.
+                                ' Didle tells whether this item's call ctrl is idle.
+                                cild(sQ1, "<ctrl type=""call", "/ctrl", itemNr)
                                 If InStr(sQ2, "disp=""idle") <> 0 Then
                                     Didle = True
                                 Else
                                     Didle = False
                                 End If
-                                cild(sQ1, "<ctrl type=""call", "/ctrl", itemNr)
                                 If InStr(sQ2, "disp=""waiting") <> 0 Then
                                     If InStr(sQ2, "state=""ringing") <> 0 Then
                                         TaussQ2("<ep type=""userB"" e164=""")

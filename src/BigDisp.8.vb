@@ -427,8 +427,7 @@ Partial Public NotInheritable Class BigDisp
             ' A new dialog is made on each click, with no new-folder button.
             FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
             FolderBrowserDialog1.ShowNewFolderButton = False
-            FolderBrowserDialog1.ShowDialog()
-            PathTTS.Text = FolderBrowserDialog1.SelectedPath
+            If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then PathTTS.Text = FolderBrowserDialog1.SelectedPath
         Catch ex As Exception
 
         End Try

@@ -72,7 +72,7 @@ Partial Public NotInheritable Class BigDisp
     ''' Declare statements are implicitly Shared, so this can be called without a form instance. It
     ''' returns the handle of the window that currently has the keyboard focus.
     ''' </summary>
-    Public Declare Function GetForegroundWindow Lib "user32.dll" () As Long
+    Public Declare Function GetForegroundWindow Lib "user32.dll" () As IntPtr
 
     ''' <summary>
     ''' These shared fields exist once per process, not once per form, so the rest of the program

@@ -16,6 +16,17 @@ Public Class JoinTests
         Show(Screen("idle.xml"))
         Tick(Function() Forms.BigDisp.GSPDauer)
         Assert.Equal("01:05", Text("GZeit"))
+
+        ' The clock and date keep their form under a regional format that writes 12/16/2026 2:05:09 PM.
+        Dim regional As Globalization.CultureInfo = OnUI(Function() Threading.Thread.CurrentThread.CurrentCulture)
+        OnUI(Sub()
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                 Forms.BD1.Zeit.Tag = -1
+             End Sub)
+        Poll()
+        OnUI(Sub() Threading.Thread.CurrentThread.CurrentCulture = regional)
+        Assert.Matches("^\d\d:\d\d$", Text("Zeit"))
+        Assert.Equal(Now.ToString("dd.MM.yy"), Text("Datum", "BD2"))
     End Sub
 
     <Fact>

@@ -52,10 +52,10 @@ Friend Module Program
                 Said.Add(f.Text)
                 f.Close()
             ElseIf f.GetType().Name = "DialogForm" Then
-                ' A colour or folder dialog: the user picks Answer and presses OK.
+                ' A colour or folder dialog: the user picks Answer and presses OK, or Cancel if there is none.
                 Dim owner As Object = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
                 If TypeOf owner Is ColorDialog Then CType(owner, ColorDialog).Color = CType(Answer, Color) Else CType(owner, FolderBrowserDialog).SelectedPath = CStr(Answer)
-                f.DialogResult = DialogResult.OK
+                f.DialogResult = If(Answer Is Nothing, DialogResult.Cancel, DialogResult.OK)
             End If
         Next
     End Sub

@@ -135,6 +135,9 @@ Public Class ScreenTests
         Assert.Equal({"Default", "Deutsch", "Italiano", "Norsk"}, OnUI(Function() Forms.BigDisp.Sprache.Items.Cast(Of String).ToArray()))
         Show(Screen("idle.xml"))
         Assert.Equal({"frei", "Rufe 2 CB 1"}, {Text("Zeile8"), Text("Zeile5")})
+        Start(Konf("12=Norsk"))
+        Show(Screen("calllist.xml"))
+        Assert.Equal("Samtaler (inng.)", Text("Zeile7"))
     End Sub
 
     <Fact>

@@ -119,6 +119,9 @@ Public Class SetupTests
         Answer = "/tmp/voices"
         Press(Function() Forms.BigDisp.TTSbut)
         Assert.Equal("/tmp/voices", Text("PathTTS", "BigDisp"))
+        Answer = Nothing
+        Press(Function() Forms.BigDisp.TTSbut)
+        Assert.Equal("/tmp/voices", Text("PathTTS", "BigDisp"))
     End Sub
 
 End Class
