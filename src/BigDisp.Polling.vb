@@ -16,14 +16,12 @@ Partial Public NotInheritable Class BigDisp
         If TimerRekur = True Then Exit Sub
         TimerRekur = True
         Dim objResponse As System.Net.HttpWebResponse
-        Dim Destinatairs As System.Net.WebRequest
+        Dim req As System.Net.WebRequest
         Dim Daten As String
-        Dim iAngabe As Stream
+        Dim mystream As Stream
         Dim cred As System.Net.CredentialCache
         Dim Creds As System.Net.NetworkCredential
         Dim Reader As StreamReader
-
-        Dim myException As Exception
 
         Try
             If Timer1.Tag = "1" Then
@@ -94,13 +92,13 @@ Partial Public NotInheritable Class BigDisp
                 cred.Add(New System.Uri(MeineAdresse), "Basic", Creds)
 
                 'Login auf Phone
-                Destinatairs = CType(System.Net.WebRequest.Create(MeineAdresse), System.Net.WebRequest)
-                Destinatairs.Credentials = cred
-                objResponse = CType(Destinatairs.GetResponse, System.Net.HttpWebResponse)
+                req = System.Net.WebRequest.Create(MeineAdresse)
+                req.Credentials = cred
+                objResponse = CType(req.GetResponse, System.Net.HttpWebResponse)
 
                 'Datenquelle lesen
-                iAngabe = objResponse.GetResponseStream
-                Reader = New StreamReader(iAngabe)
+                mystream = objResponse.GetResponseStream
+                Reader = New StreamReader(mystream)
 
                 Daten = Reader.ReadToEnd()
                 Application.DoEvents()
@@ -118,7 +116,7 @@ Partial Public NotInheritable Class BigDisp
                     Mencoding()
                 End If
                 objResponse.Close()
-                iAngabe.Close()
+                mystream.Close()
                 Reader.Close()
             End If
 
@@ -128,7 +126,7 @@ Partial Public NotInheritable Class BigDisp
             If LoopCnt > 1000000 Then LoopCnt = 0
 
             TimerRekur = False
-        Catch myException
+        Catch ex As Exception
             ' A reply that fails while it is read is closed too, so its connection is freed.
             If Not objResponse Is Nothing Then objResponse.Close()
             If Err.Number <> 0 Then
@@ -187,8 +185,5 @@ Partial Public NotInheritable Class BigDisp
             KonfigLoad()
         End If
     End Sub
-
-#Region "  Form und Compiler-Designer Felder  "
-#End Region
 
 End Class
