@@ -13,7 +13,6 @@ Imports System.Drawing.Text
 Imports System.Runtime.InteropServices
 Imports System.Net.Sockets
 Imports System.Web
-Imports BigDisplay.ITelMsg
 
 
 Partial Public Class BigDisp

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class BigDisp
                 End If
             Next x
         Catch ex As Exception
-            If Err.Number <> Nothing Then
+            If Err.Number <> 0 Then
                 FileOpen(99, "iPD_Log.txt", OpenMode.Append, OpenAccess.ReadWrite)
                 PrintLine(99, Now() & " Event:" & Str(Err.Number) & " " & Err.Description & " <error in Regional>")
                 FileClose(99)
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class BigDisp
 
     End Sub
 
-    Private Shadows Sub Escape_Click(sender As System.Object, e As System.EventArgs) Handles Escape.Click
+    Private Sub Escape_Click(sender As System.Object, e As System.EventArgs) Handles Escape.Click
         KonfigLoad()
         BD1.Konfig.Tag = ""
     End Sub
@@ -273,12 +273,12 @@ Partial Public NotInheritable Class BigDisp
                     ' added part is spoken. Otherwise the counter goes back to 0 and speaking
                     ' starts over.
                     If TTSDialOut <> BD1.TTSMonitor.Text Then
-                        If Len(TTSDialOut) <> Nothing Then
+                        If Len(TTSDialOut) <> 0 Then
                             If Mid(BD1.TTSMonitor.Text, 1, Len(TTSDialOut)) <> TTSDialOut Then
-                                TTSDialoutCNT = Nothing
+                                TTSDialoutCNT = 0
                             End If
                         Else
-                            TTSDialoutCNT = Nothing
+                            TTSDialoutCNT = 0
                         End If
                         TTSDialOut = BD1.TTSMonitor.Text
                     End If
@@ -423,7 +423,6 @@ Partial Public NotInheritable Class BigDisp
 
     Private Sub TTSbut_Click(sender As System.Object, e As System.EventArgs) Handles TTSbut.Click
         Try
-            Dim fbd As New FolderBrowserDialog
             ' A new dialog is made on each click, with no new-folder button.
             FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
             FolderBrowserDialog1.ShowNewFolderButton = False

@@ -15,7 +15,7 @@ Partial Public NotInheritable Class BigDisp
         ' starts while another is running returns at once.
         If TimerRekur = True Then Exit Sub
         TimerRekur = True
-        Dim objResponse As System.Net.HttpWebResponse
+        Dim objResponse As System.Net.HttpWebResponse = Nothing
         Dim req As System.Net.WebRequest
         Dim Daten As String
         Dim mystream As Stream

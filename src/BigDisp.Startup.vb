@@ -89,7 +89,7 @@ Partial Public NotInheritable Class BigDisp
     Public Sub ErstWebStartup()
         Dim permissions As CredentialCache
         Dim credentials As NetworkCredential
-        Dim resp As HttpWebResponse
+        Dim resp As HttpWebResponse = Nothing
         Dim mystream As Stream
         Dim req As WebRequest
         Dim sr As StreamReader

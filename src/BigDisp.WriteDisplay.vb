@@ -124,7 +124,6 @@ Partial Public NotInheritable Class BigDisp
                                     End Select
                                 End If
                                 BD1.Ncw.Text = Text
-                                BD1.Ncw.Text = Text
                                 BD2.Ncw.Text = BD1.Ncw.Text
                             End If
 

@@ -84,7 +84,6 @@ Partial Public NotInheritable Class BigDisp
     Public Shared Nib1 As String
     Public Shared sQuelltext2 As String
     Public Shared IPadr As String
-    Public Shared asdf As String
     Public Shared MeineAdresse As String
     Public Shared DeltaXML As String   'Ist es eine Delta- oder eine Basis-Bildschirm-XML Datei?
     Public Shared deltaKeys As String
