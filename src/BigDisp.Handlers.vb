@@ -231,7 +231,7 @@ Partial Public NotInheritable Class BigDisp
             Dim letztesXML As Integer = InStr(DeltaXML, ">")
             If letztesXML > 0 Then
                 DeltaXML = Mid(DeltaXML, letztesXML + 1)
-                DeltaXML = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "iso-8859-1" & Chr(34) & "?>" & DeltaXML
+                DeltaXML = "<?xml version=""1.0"" encoding=""iso-8859-1""?>" & DeltaXML
             End If
             ' Only leading spaces are trimmed, so screen 1 at second 7 gives "iPD_TrDis1_ 7.xml".
             ' Output mode overwrites a file of the same name, so a screen traced again at the same

@@ -12,19 +12,19 @@ Partial Public Class BigDisp
         Dim sbx1 As String
         Dim xsq2 As Boolean
         Try
-            If InStr(sQ2, "visible=" & Chr(34) & "true") <> 0 Then
+            If InStr(sQ2, "visible=""true") <> 0 Then
                 Dim sQx As String
                 sQx = sQ2
                 'Menu
                 'Alle initiele element
-                cild(sQ2, "<screen type=" & Chr(34) & "ctrl", ">", 0)
+                cild(sQ2, "<screen type=""ctrl", ">", 0)
 
-                TaussQ2("name=" & Chr(34))
+                TaussQ2("name=""")
                 ' First letter upper-cased; at most 23 characters are kept.
                 Nib1 = UCase(Mid(Nib1, 1, 1)) & Mid(Nib1, 2, 22)
                 WrDsp(Nib1, 7, 2)
                 lp = 0
-                TaussQ2("ctrl-nr=" & Chr(34))
+                TaussQ2("ctrl-nr=""")
                 ' Val of a missing count is 0, so yy is -1 and no rows are written.
                 yy = Val(Nib1) - 1
                 'Display space clean
@@ -48,18 +48,18 @@ Partial Public Class BigDisp
                     ' If there are fewer elements than ctrl-nr, the walk stops here and rows
                     ' already written stay.
                     If sQ2 = "" Then Return
-                    TaussQ2("name=" & Chr(34))
-                    If InStr(sQ2, "ctrl type=" & Chr(34) & "text") <> 0 Then
+                    TaussQ2("name=""")
+                    If InStr(sQ2, "ctrl type=""text") <> 0 Then
                         Nib1 = Replace(Nib1, "-", " ")
                     End If
-                    If InStr(sQ2, "ctrl type=" & Chr(34) & "button") <> 0 Then
+                    If InStr(sQ2, "ctrl type=""button") <> 0 Then
                         Regional(Nib1)
                         Nib1 = Mid(Nib1 & ".............................." _
                         , 1, 22)
                     End If
                     ' Taken before the active lookup, because that lookup overwrites Nib1.
                     sbx1 = UCase(Mid(Nib1, 1, 1)) & Mid(Nib1, 2, 22)
-                    TaussQ2("active=" & Chr(34))
+                    TaussQ2("active=""")
                     If Nib1 = "true" Then
                         xsq2 = True
                         cursorClear()
@@ -102,13 +102,13 @@ Partial Public Class BigDisp
                 WrDsp(Nib1, 8, 12)
                 WrDsp(Nib1, 8, 2)
 
-                If InStr(sQ2, "name=" & Chr(34) & "message") <> 0 Then
+                If InStr(sQ2, "name=""message") <> 0 Then
 
                     ' Order matters here: the call-lists form is cut out first, and the next call
                     ' looks for the editor only inside it.
-                    cild(sQ1, "<form name=" & Chr(34) & "call-lists", "/current>", 0)
-                    cild(sQ2, "<ctrl type=" & Chr(34) & "editor", "/>", 0)
-                    If InStr(sQ2, "active=" & Chr(34) & "true") <> 0 Then 'Alleen indien actief
+                    cild(sQ1, "<form name=""call-lists", "/current>", 0)
+                    cild(sQ2, "<ctrl type=""editor", "/>", 0)
+                    If InStr(sQ2, "active=""true") <> 0 Then 'Alleen indien actief
                         WrDsp("", 6, 5)
                         WrDsp("", 1, 6)
                     Else
@@ -117,8 +117,8 @@ Partial Public Class BigDisp
                     End If
 
                     'Hier Alle element
-                    cild(sQ1, "<ctrl type=" & Chr(34) & "editor", "/>", 0)
-                    TaussQ2("text=" & Chr(34))
+                    cild(sQ1, "<ctrl type=""editor", "/>", 0)
+                    TaussQ2("text=""")
                     ' lc is never set in this branch, so it is 0 and the text goes to row 1.
                     WrDsp(Nib1, lc + 1, 14)
 
@@ -162,9 +162,9 @@ Partial Public Class BigDisp
             Do
                 sQ2 = sqb
                 cild(sqb, "<ctrl type=", "/>", lc)
-                TaussQ2("name=" & Chr(34))
+                TaussQ2("name=""")
                 sn = Nib1 ' geeft aan in menu principe
-                TaussQ2("text=" & Chr(34))
+                TaussQ2("text=""")
                 If Nib1 = "" Then
                     Nib1 = sn
                 Else
@@ -173,17 +173,17 @@ Partial Public Class BigDisp
                     Nib1 = sn & ":" & Nib1
                 End If
                 Nib1 = Mid(Nib1, 1, 22)
-                If InStr(sQ2, "ctrl type=" & Chr(34) & "text") <> 0 Then
+                If InStr(sQ2, "ctrl type=""text") <> 0 Then
                     Nib1 = Replace(Nib1, "-", " ")
                 End If
-                If InStr(sQ2, "ctrl type=" & Chr(34) & "button") <> 0 Then
+                If InStr(sQ2, "ctrl type=""button") <> 0 Then
                     Regional(Nib1)
                     Nib1 = Mid(Nib1 & ".............................." _
                     , 1, 22)
                 End If
                 Nib1 = UCase(Mid(Nib1, 1, 1)) & Mid(Nib1, 2, 22)
                 WrDsp(Nib1, lc + 1, 2)
-                If InStr(sQ2, "active=" & Chr(34) & "true") <> 0 Then
+                If InStr(sQ2, "active=""true") <> 0 Then
                     WrDsp(Nib1, lc + 1, 6)
                 Else
                     WrDsp(Nib1, lc + 1, 5)
@@ -237,7 +237,7 @@ Partial Public Class BigDisp
             ux = InStr(sQ2, SuchText)
             If ux = 0 Then Exit Sub
             Nib1 = Mid(sQ2, ux + Len(SuchText))
-            ux = InStr(Nib1, Chr(34))
+            ux = InStr(Nib1, """")
             If ux < 2 Then Nib1 = "" : Exit Sub
             Nib1 = Mid(Nib1, 1, ux - 1)
         Catch ex As Exception
